@@ -52,6 +52,9 @@ Public Class frmMCrypt
         'Call load default input text
         SetInputToDefault()
 
+        'lay the form out once more, now that it has been scaled to its font
+        frmMCrypt_Resize(Me, EventArgs.Empty)
+
     End Sub
 
 
@@ -98,6 +101,8 @@ Public Class frmMCrypt
     Private Sub txtInputString_DragDrop(sender As Object, e As DragEventArgs) Handles txtInputString.DragDrop
         ' Drop the file on the TextBox.
         txtInputString.Text = My.Computer.FileSystem.ReadAllText(_DraggingFileName)
+        ' The next drag brings a file of its own.
+        _DraggingFileName = String.Empty
     End Sub
 
     Private Sub txtInputString_DragLeave(sender As Object, e As EventArgs) Handles txtInputString.DragLeave
@@ -589,10 +594,8 @@ Public Class frmMCrypt
         If FirstChar = "?" Then EncoderString = "94"
 
         If FirstChar = " " Then EncoderString = "95"
+        If FirstChar = vbCr Then EncoderString = ""
         If FirstChar = vbLf Then
-            If OutputString.Length >= 2 Then
-                OutputString = OutputString.Remove(OutputString.Length - 2)
-            End If
             EncoderString = "96"
         End If
     End Sub
