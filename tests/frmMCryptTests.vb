@@ -37,9 +37,14 @@ Public Class frmMCryptTests
     Private Function Process(form As frmMCrypt, text As String, password As String) As String
         form.Controls("txtInputString").Text = text
         form.Controls("txtPassWord").Text = password
-        CType(form.Controls("txtProcess"), Button).PerformClick()
+        Press(form, "txtProcess")
         Return form.Controls("txtOutputString").Text
     End Function
+
+    ' ---- Press one of the window's buttons ----
+    Private Sub Press(form As frmMCrypt, buttonName As String)
+        CType(form.Controls(buttonName), Button).PerformClick()
+    End Sub
 
     ' ---- Raise one of a control's own events ----
     Private Sub Raise(box As Control, eventName As String, e As EventArgs)
@@ -101,7 +106,7 @@ Public Class frmMCryptTests
 
             'the counter warns as the text comes in, - Process - once more
             ReadMessage(Sub() form.Controls("txtInputString").Text = New String("a"c, 16001))
-            Assert.Equal("Input text cannot exceed 16000 characters", ReadMessage(Sub() CType(form.Controls("txtProcess"), Button).PerformClick()))
+            Assert.Equal("Input text cannot exceed 16000 characters", ReadMessage(Sub() Press(form, "txtProcess")))
             Assert.Equal("", form.Controls("txtOutputString").Text)
         End Using
     End Sub
@@ -143,10 +148,10 @@ Public Class frmMCryptTests
     Public Sub ClearButtonsBringBackTheHintAndEmptyTheOutput()
         Using form = OpenForm()
             Process(form, "Hello World", "secretpass12")
-            CType(form.Controls("cmdClearOutput"), Button).PerformClick()
+            Press(form, "cmdClearOutput")
             Assert.Equal("", form.Controls("txtOutputString").Text)
 
-            CType(form.Controls("cmdClearInput"), Button).PerformClick()
+            Press(form, "cmdClearInput")
             Assert.Equal(Hint, form.Controls("txtInputString").Text)
             Assert.Equal(Color.Gray, form.Controls("txtInputString").ForeColor)
         End Using
@@ -156,19 +161,19 @@ Public Class frmMCryptTests
     Public Sub ClipboardButtonsCopyAndPaste()
         Using form = OpenForm()
             Dim encrypted = Process(form, "Hello World", "secretpass12")
-            CType(form.Controls("cmdCopyOutput"), Button).PerformClick()
+            Press(form, "cmdCopyOutput")
             Assert.Equal(encrypted, Clipboard.GetText())
 
             form.Controls("txtInputString").Text = "copied input"
-            CType(form.Controls("cmdCopyInput"), Button).PerformClick()
+            Press(form, "cmdCopyInput")
             Assert.Equal("copied input", Clipboard.GetText())
 
             'an empty box leaves the clipboard as it is
-            CType(form.Controls("cmdCopyOutput"), Button).PerformClick()
+            Press(form, "cmdCopyOutput")
             Assert.Equal("copied input", Clipboard.GetText())
 
             Clipboard.SetText(encrypted)
-            CType(form.Controls("cmdPasteInput"), Button).PerformClick()
+            Press(form, "cmdPasteInput")
             Assert.Equal(encrypted, form.Controls("txtInputString").Text)
         End Using
     End Sub
@@ -179,11 +184,11 @@ Public Class frmMCryptTests
         Dim before = Directory.GetFiles(desktop, "MCrypt Export - *.txt")
         Using form = OpenForm()
             'nothing is written while the output is empty
-            CType(form.Controls("cmdExport"), Button).PerformClick()
+            Press(form, "cmdExport")
             Assert.Equal(before, Directory.GetFiles(desktop, "MCrypt Export - *.txt"))
 
             Dim encrypted = Process(form, "Hello World", "secretpass12")
-            CType(form.Controls("cmdExport"), Button).PerformClick()
+            Press(form, "cmdExport")
             Dim written = Directory.GetFiles(desktop, "MCrypt Export - *.txt").Except(before).Single()
             Dim exported = File.ReadAllText(written)
             File.Delete(written)
@@ -250,7 +255,7 @@ Public Class frmMCryptTests
             Assert.Equal("", form.Controls("txtOutputString").Text)
             Assert.Equal("Help", help.Text)
 
-            Assert.Equal("www.textcipher.example", ReadMessage(Sub() CType(form.Controls("cmdAbout"), Button).PerformClick()))
+            Assert.Equal("www.textcipher.example", ReadMessage(Sub() Press(form, "cmdAbout")))
         End Using
     End Sub
 
