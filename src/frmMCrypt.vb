@@ -392,6 +392,12 @@ Public Class frmMCrypt
                         'get the encoded characters of the first string characters
                         StringEncoder()
 
+                        'a character without a code cannot be encrypted
+                        If EncoderString = "" And FirstChar <> vbCr Then
+                            MsgBox("Input text cannot contain the character """ & FirstChar & """")
+                            Exit Sub
+                        End If
+
                         'add the encoded character strings together
                         OutputString = OutputString & EncoderString
 
@@ -410,8 +416,13 @@ Public Class frmMCrypt
 
                 If ToDecode = 1 Then
 
-                    'get stringdecodeswaps
-                    DecodeInputString()
+                    'get stringdecodeswaps - a template key that does not point inside the string was not made here
+                    Try
+                        DecodeInputString()
+                    Catch ex As ArgumentOutOfRangeException
+                        MsgBox("Input text is not a complete encrypted text")
+                        InputString = ""
+                    End Try
 
                     'loop until input string is empty
                     While InputString.Length > 1
@@ -451,6 +462,9 @@ Public Class frmMCrypt
 
     ' ---- Handle one to one string encoding ----
     Private Sub StringEncoder()
+
+        'a character outside the table, and the vbCr of a line break, has no code
+        EncoderString = ""
 
         If FirstChar = "`" Then EncoderString = "01"
         If FirstChar = "~" Then EncoderString = "02"
@@ -594,7 +608,6 @@ Public Class frmMCrypt
         If FirstChar = "?" Then EncoderString = "94"
 
         If FirstChar = " " Then EncoderString = "95"
-        If FirstChar = vbCr Then EncoderString = ""
         If FirstChar = vbLf Then
             EncoderString = "96"
         End If
@@ -834,6 +847,9 @@ Public Class frmMCrypt
 
     ' ---- Calc encrypion digits per password character ----
     Private Sub PasswordCoder()
+
+        'a character outside the table adds no digits
+        PasswordCoderReturn = 0
 
         If FirstChar = "`" Then PasswordCoderReturn = 1
         If FirstChar = "~" Then PasswordCoderReturn = 2

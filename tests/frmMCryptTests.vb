@@ -75,6 +75,10 @@ Public Class frmMCryptTests
 
             'the codes of the characters are swapped about, not left in order
             Assert.False(output.StartsWith("]6431696943"))
+
+            'a character without a code is refused, not given the code of the one before it
+            Assert.Equal("Input text cannot contain the character """ & vbTab & """", ReadMessage(Sub() Process(form, "Hello" & vbTab & "World", "secretpass12")))
+            Assert.Equal("", form.Controls("txtOutputString").Text)
         End Using
     End Sub
 
@@ -84,6 +88,10 @@ Public Class frmMCryptTests
             Dim encrypted = Process(form, "Hello World", "secretpass12")
             Assert.Equal("Hello World", Process(form, encrypted, "secretpass12"))
             Assert.NotEqual("Hello World", Process(form, encrypted, "secretpass13"))
+
+            'a password character without a code counts the same both ways
+            encrypted = Process(form, "Hello World", "pässwort1234")
+            Assert.Equal("Hello World", Process(form, encrypted, "pässwort1234"))
         End Using
     End Sub
 
@@ -102,6 +110,7 @@ Public Class frmMCryptTests
         Using form = OpenForm()
             Assert.Equal("Input text must be at least 2 characters", ReadMessage(Sub() Process(form, "a", "secretpass12")))
             Assert.Equal("Password must be at least 10 digits long", ReadMessage(Sub() Process(form, "Hello World", "Password")))
+            Assert.Equal("Input text is not a complete encrypted text", ReadMessage(Sub() Process(form, "]12", "secretpass12")))
             Assert.Equal("", form.Controls("txtOutputString").Text)
 
             'the counter warns as the text comes in, - Process - once more
