@@ -24,7 +24,7 @@ Partial Class frmMCrypt
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMCrypt))
         Me.txtPassWord = New System.Windows.Forms.TextBox()
-        Me.txtProcess = New System.Windows.Forms.Button()
+        Me.cmdProcess = New System.Windows.Forms.Button()
         Me.txtOutputString = New System.Windows.Forms.TextBox()
         Me.txtInputString = New System.Windows.Forms.TextBox()
         Me.cmdCopyInput = New System.Windows.Forms.Button()
@@ -50,15 +50,15 @@ Partial Class frmMCrypt
         Me.txtPassWord.TabIndex = 9
         Me.txtPassWord.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'txtProcess
+        'cmdProcess
         '
-        Me.txtProcess.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtProcess.Location = New System.Drawing.Point(12, 4)
-        Me.txtProcess.Name = "txtProcess"
-        Me.txtProcess.Size = New System.Drawing.Size(137, 28)
-        Me.txtProcess.TabIndex = 8
-        Me.txtProcess.Text = "- Process -"
-        Me.txtProcess.UseVisualStyleBackColor = True
+        Me.cmdProcess.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdProcess.Location = New System.Drawing.Point(12, 4)
+        Me.cmdProcess.Name = "cmdProcess"
+        Me.cmdProcess.Size = New System.Drawing.Size(137, 28)
+        Me.cmdProcess.TabIndex = 8
+        Me.cmdProcess.Text = "- Process -"
+        Me.cmdProcess.UseVisualStyleBackColor = True
         '
         'txtOutputString
         '
@@ -217,7 +217,7 @@ Partial Class frmMCrypt
         Me.Controls.Add(Me.cmdCopyOutput)
         Me.Controls.Add(Me.cmdClearInput)
         Me.Controls.Add(Me.cmdCopyInput)
-        Me.Controls.Add(Me.txtProcess)
+        Me.Controls.Add(Me.cmdProcess)
         Me.Controls.Add(Me.txtOutputString)
         Me.Controls.Add(Me.txtInputString)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -228,7 +228,7 @@ Partial Class frmMCrypt
 
     End Sub
     Friend WithEvents txtPassWord As TextBox
-    Friend WithEvents txtProcess As Button
+    Friend WithEvents cmdProcess As Button
     Friend WithEvents txtOutputString As TextBox
     Friend WithEvents txtInputString As TextBox
     Friend WithEvents cmdCopyInput As Button

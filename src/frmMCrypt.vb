@@ -310,7 +310,7 @@ Public Class frmMCrypt
     End Sub
 
     ' ---- Process string ----
-    Private Sub txtProcess_Click_1(sender As Object, e As EventArgs) Handles txtProcess.Click
+    Private Sub cmdProcess_Click(sender As Object, e As EventArgs) Handles cmdProcess.Click
 
         ' - Get Input string and length -
         InputString = txtInputString.Text

@@ -37,7 +37,7 @@ Public Class frmMCryptTests
     Private Function Process(form As frmMCrypt, text As String, password As String) As String
         form.Controls("txtInputString").Text = text
         form.Controls("txtPassWord").Text = password
-        Press(form, "txtProcess")
+        Press(form, "cmdProcess")
         Return form.Controls("txtOutputString").Text
     End Function
 
@@ -115,7 +115,7 @@ Public Class frmMCryptTests
 
             'the counter warns as the text comes in, - Process - once more
             ReadMessage(Sub() form.Controls("txtInputString").Text = New String("a"c, 16001))
-            Assert.Equal("Input text cannot exceed 16000 characters", ReadMessage(Sub() Press(form, "txtProcess")))
+            Assert.Equal("Input text cannot exceed 16000 characters", ReadMessage(Sub() Press(form, "cmdProcess")))
             Assert.Equal("", form.Controls("txtOutputString").Text)
         End Using
     End Sub
