@@ -41,7 +41,7 @@ Public Class frmMCrypt
     Dim EncryptionPositionString2 As String
 
     ' ---- Program entry point ----
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMCrypt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.MinimumSize = New Size(700, 500)
         txtInputString.AllowDrop = True
